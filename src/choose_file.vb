@@ -27,7 +27,7 @@ Partial Public Class choose_file
                       System.Drawing.Printing.PrinterSettings.InstalledPrinters
             PrinterBox.Items.Add(printer.ToLower)
             If printer = default_printer Then
-                PrinterBox.SelectedIndex = PrinterBox.Items.IndexOf(printer)
+                PrinterBox.SelectedIndex = PrinterBox.Items.IndexOf(printer.ToLower)
             End If
         Next
 
