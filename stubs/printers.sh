@@ -5,16 +5,15 @@
 set -e
 cd "$(dirname "$0")"
 pgrep -x cupsd >/dev/null || cupsd
-until lpstat -r >/dev/null 2>&1; do sleep 0.2; done
+until lpstat -r | grep -qx "scheduler is running"; do sleep 0.2; done
 gcc -shared -fPIC -o winspool.drv winspool.c -lcups
 port=9101
 for printer in laser inkjet; do
     dir=$PWD/printed/$printer
     mkdir -p "$dir"
-    if ! pgrep -f "TCP-LISTEN:$port," >/dev/null; then
-        setsid socat TCP-LISTEN:$port,bind=localhost,reuseaddr,fork \
-            SYSTEM:"cat > $dir/.job-\$\$ && mv $dir/.job-\$\$ $dir/job-\$\$.prn" </dev/null >/dev/null 2>&1 &
-    fi
+    pkill -f "TCP-LISTEN:$port," && sleep 0.5 || true
+    setsid socat TCP-LISTEN:$port,bind=localhost,reuseaddr,fork \
+        SYSTEM:"cat > $dir/.job-\$\$ && mv $dir/.job-\$\$ $dir/job-\$\$.prn" </dev/null >/dev/null 2>&1 &
     lpadmin -p $printer -v socket://localhost:$port -E
     port=$((port + 1))
 done
