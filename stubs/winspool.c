@@ -6,7 +6,7 @@
 #include <string.h>
 
 typedef struct { char *pDocName, *pOutputFile, *pDatatype; } DOC_INFO_1A;
-typedef struct { char name[256]; int job; } printer;
+typedef struct { char name[256]; } printer;
 
 int OpenPrinterA(const char *name, printer **handle, void *defaults)
 {
@@ -27,11 +27,11 @@ int ClosePrinter(printer *handle)
 
 int StartDocPrinterA(printer *handle, int level, DOC_INFO_1A *info)
 {
-    handle->job = cupsCreateJob(CUPS_HTTP_DEFAULT, handle->name, info->pDocName, 0, NULL);
-    if (handle->job && cupsStartDocument(CUPS_HTTP_DEFAULT, handle->name, handle->job, info->pDocName,
-                                         CUPS_FORMAT_RAW, 1) != HTTP_STATUS_CONTINUE)
-        handle->job = 0;
-    return handle->job;
+    int job = cupsCreateJob(CUPS_HTTP_DEFAULT, handle->name, info->pDocName, 0, NULL);
+    if (job && cupsStartDocument(CUPS_HTTP_DEFAULT, handle->name, job, info->pDocName, CUPS_FORMAT_RAW, 1)
+               != HTTP_STATUS_CONTINUE)
+        return 0;
+    return job;
 }
 
 int EndDocPrinter(printer *handle)
