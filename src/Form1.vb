@@ -15,6 +15,10 @@ Public Class Form1
     Public Shared Sub Print_it()
         Dim pd As New System.Drawing.Printing.PrintDocument
         If raw Then
+            ' choose_file lists printers lower-cased; the printer is set by its own name.
+            For Each name As String In System.Drawing.Printing.PrinterSettings.InstalledPrinters
+                If name.ToLower = printer_name.ToLower Then printer_name = name
+            Next
             pd.PrinterSettings.PrinterName = printer_name
         End If
         streamToPrint = New System.IO.StringReader(whatToPrint)

@@ -56,6 +56,7 @@ Partial Public Class choose_file
                 printfile.Close()
                 Return
             End Try
+            printfile.Close()
 
             ' An empty file prints nothing.
             If Not (Form1.whatToPrint = "") Then

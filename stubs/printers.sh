@@ -1,15 +1,15 @@
 #!/usr/bin/env bash
-# Stand-in printers: two CUPS queues, laser (the default) and inkjet, whose device is a listener
+# Stand-in printers: two CUPS queues, Laser (the default) and InkJet, whose device is a listener
 # on a localhost port that writes each job it gets, unchanged, to its own file in
-# stubs/printed/<printer>/. Also builds the stand-in spooler stubs/winspool.drv. Safe to run again.
+# stubs/printed/<printer, lower-cased>/. Also builds the stand-in spooler stubs/winspool.drv. Safe to run again.
 set -e
 cd "$(dirname "$0")"
 pgrep -x cupsd >/dev/null || cupsd
 until lpstat -r | grep -qx "scheduler is running"; do sleep 0.2; done
 gcc -shared -fPIC -o winspool.drv winspool.c -lcups
 port=9101
-for printer in laser inkjet; do
-    dir=$PWD/printed/$printer
+for printer in Laser InkJet; do
+    dir=$PWD/printed/${printer,,}
     mkdir -p "$dir"
     pkill -f "TCP-LISTEN:$port," && sleep 0.5 || true
     setsid socat TCP-LISTEN:$port,bind=localhost,reuseaddr,fork \
@@ -17,4 +17,4 @@ for printer in laser inkjet; do
     lpadmin -p $printer -v socket://localhost:$port -E
     port=$((port + 1))
 done
-lpadmin -d laser
+lpadmin -d Laser
