@@ -64,10 +64,10 @@ Partial Public Class choose_file
                     ' raw and printer_name are set before Print_it is called, so they must stay
                     ' ahead of that call.
                     Form1.raw = True
-                    Form1.printer_name = PrinterBox.Text.ToString
+                    Form1.printer_name = PrinterBox.Text
                     Form1.Print_it()
                 Else
-                    Form1.RawPrinterHelper.SendStringToPrinter(PrinterBox.Text.ToString, Form1.whatToPrint)
+                    Form1.RawPrinterHelper.SendStringToPrinter(PrinterBox.Text, Form1.whatToPrint)
                 End If
             End If
         End If
